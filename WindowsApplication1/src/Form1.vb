@@ -1,7 +1,6 @@
 Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim c, r As Integer
 
         'Init control, this code must be run just 1 time
         Me.AxSoundVolume1.InitControl()
@@ -97,7 +96,7 @@ Public Class Form1
     End Sub
 
     Sub Refresh_DevicesComboBox()
-        Dim c, r As Integer
+        Dim c As Integer
 
         ' Cleared first so that a refresh does not add duplicates.
         ComboBox1.Items.Clear()
